@@ -248,7 +248,7 @@ Public Class MRD_MRDMaster
         'ModuleName
         Dim objMenuBll As New MenuBLL
         Dim dtModule As DataTable = objMenuBll.GetModuleName("MD")
-        If dtModule.Rows.Count > 1 AndAlso Not IsDBNull(dtModule.Rows(0)("MODL_NAME")) Then lblModuleTitle.InnerText = dtModule.Rows(0)("MODL_NAME")
+        If dtModule.Rows.Count > 0 AndAlso Not IsDBNull(dtModule.Rows(0)("MODL_NAME")) Then lblModuleTitle.InnerText = dtModule.Rows(0)("MODL_NAME")
 
         Dim selectedDoctor As String = hdnDocCode.Value
         If selectedDoctor.Trim.Length > 0 Then
