@@ -1,7 +1,7 @@
 -- Sample data: one hospital (not central) with its group-hospital row, three doctors, the MRD module and its
 -- menus, two MRD outlets and three users: SUPERVISOR (password super123, every right), CLERK (clerk123, some
 -- menus and the right MRDVF) and NOMENU (nomenu123, no menus and no outlets).
-INSERT INTO hospital VALUES ('H01', 'City General Hospital', '12 Park Road', '', 'Ernakulam', 'Kerala 682011', false, 20);
+INSERT INTO hospital VALUES ('H01', 'City General Hospital', '12 Park Road', '', 'Ernakulam', 'Kerala 682011', false, 10);
 INSERT INTO multi_hospital VALUES ('H01', 'City Hospitals Group', 'Group Office', NULL, 'MG Road', 'Kochi');
 
 INSERT INTO doctor VALUES ('D01', 'H01', 'ANIL KUMAR'), ('D02', 'H01', 'BEENA THOMAS'), ('D03', 'H01', 'CHARLES JOSEPH');

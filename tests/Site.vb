@@ -14,8 +14,8 @@ Public Class Site
         Return Send(_client.GetAsync(BaseUrl & relativeUrl).Result)
     End Function
 
-    ' Posts the last page's form: its hidden inputs with their values, then values over them.
-    Public Function Post(ByVal values As Dictionary(Of String, String)) As String
+    ' Posts the last page's form: its hidden inputs with their values, then values over them; to relativeUrl if given.
+    Public Function Post(ByVal values As Dictionary(Of String, String), Optional ByVal relativeUrl As String = Nothing) As String
         Dim fields As New Dictionary(Of String, String)
         For Each tag As Match In Regex.Matches(Html, "<input [^>]*type=""hidden""[^>]*>")
             Dim name As Match = Regex.Match(tag.Value, "name=""([^""]+)""")
@@ -25,7 +25,7 @@ Public Class Site
         For Each pair As KeyValuePair(Of String, String) In values
             fields(pair.Key) = pair.Value
         Next
-        Return Send(_client.PostAsync(BaseUrl & Path, New FormUrlEncodedContent(fields)).Result)
+        Return Send(_client.PostAsync(BaseUrl & If(relativeUrl, Path), New FormUrlEncodedContent(fields)).Result)
     End Function
 
     Private Function Send(ByVal response As HttpResponseMessage) As String
