@@ -297,7 +297,7 @@ Public Class MRD_MRDMaster
             'Div start
             strListContent = "<div style='background-color: rgb(100, 93, 93);'>"
             strListContent = strListContent + "<span id='SpanDoc' class='DocSelTitle' style='width:90%;cursor:pointer;margin-top: 0px; margin-left: 0px;' >"
-            strListContent = strListContent + "<label  for='ChkDrAll' style='cursor:pointer;'>Select All Doctors<label>"
+            strListContent = strListContent + "<label  for='ChkDrAll' style='cursor:pointer;'>Select All Doctors</label>"
             strListContent = strListContent + "<img id='btnDocChkDrAll' class='NewButton' style='width: 10px;height: 10px;float: right;margin-top: 1px;margin-right: 10%;display:none'  title='Select All' src='../img/Confirm.png'/>"
             If CBool(hdnDocSelAll.Value) Then
                 strListContent = strListContent + "<input type='checkbox' id='ChkDrAll' title='Select All' style='float: left;margin-right:2px;top: 2px;' checked='ckecked'/>"
@@ -333,7 +333,7 @@ Public Class MRD_MRDMaster
                     End If
                 End If
 
-                strListContent = strListContent + "<li " & "data-docode=" & drow("DO_CODE") & " data-docname=" & StrConv(Trim(drow("DOC_NAME")), VbStrConv.ProperCase) & ">" & "<a href='#' " & strClass & " > Dr. " & StrConv(Trim(drow("DOC_NAME")), VbStrConv.ProperCase) & "<input type='checkbox' " & blnCheck & " " & strClass & " style='float: right;margin-right: 19px;top: 3px;border-style: none;display:none'/>" & "</a></li>"
+                strListContent = strListContent + "<li " & "data-docode=""" & drow("DO_CODE") & """ data-docname=""" & StrConv(Trim(drow("DOC_NAME")), VbStrConv.ProperCase) & """>" & "<a href='#' " & strClass & " > Dr. " & StrConv(Trim(drow("DOC_NAME")), VbStrConv.ProperCase) & "<input type='checkbox' " & blnCheck & " " & strClass & " style='float: right;margin-right: 19px;top: 3px;border-style: none;display:none'/>" & "</a></li>"
             Next
             If CBool(hdnIpPageFirstTimeLoad.Value) = True Then
                 hdnIpPageFirstTimeLoad.Value = False
@@ -465,6 +465,7 @@ Public Class MRD_MRDMaster
 
             If prevGroup > 0 Then
                 StrBuilder.AppendLine("</article>")
+                StrBuilder.AppendLine("</div>")
             End If
 
             If dtmenu.Rows.Count > 0 Then

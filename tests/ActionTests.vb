@@ -10,7 +10,7 @@ Public Class ActionTests
         Dim browser As Site = Site.SignIn("CLERK", "clerk123")
         Dim html As String = browser.Post(New Dictionary(Of String, String) From {{"__EVENTTARGET", "ctl00$btnChangeDoctor"}, {"ctl00$hdnDocCodeTemp", "D01,D02"}})
         Assert.Contains(">Selected Doctor&#39;s</span>", html)
-        Assert.Contains("<li data-docode=D03 data-docname=Charles Joseph><a href='#'  >", html)
+        Assert.Contains("<li data-docode=""D03"" data-docname=""Charles Joseph""><a href='#'  >", html)
         Assert.Contains("id=""ctl00_hdnDocCodeTemp"" type=""hidden"" value=""D01,D02,D03""", html)
         html = browser.Post(New Dictionary(Of String, String) From {{"__EVENTTARGET", "ctl00$btnChangeDoctor"}, {"ctl00$hdnDocCodeTemp", "D02"}})
         Assert.Contains(">Dr. Beena Thomas</span>", html)

@@ -41,9 +41,9 @@ Public Class PageTests
     Public Sub DoctorListOffersEveryDoctorAndSelectAll()
         Dim html As String = Site.SignIn("CLERK", "clerk123").Html
         Assert.Contains("Select All Doctors", html)
-        Assert.Contains("<li data-docode=D01 data-docname=Anil Kumar><a href='#'  class='Active'  > Dr. Anil Kumar", html)
-        Assert.Contains("data-docode=D02", html)
-        Assert.Contains("data-docode=D03", html)
+        Assert.Contains("<li data-docode=""D01"" data-docname=""Anil Kumar""><a href='#'  class='Active'  > Dr. Anil Kumar", html)
+        Assert.Contains("data-docode=""D02""", html)
+        Assert.Contains("data-docode=""D03""", html)
     End Sub
 
     <Fact>
