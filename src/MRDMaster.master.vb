@@ -323,7 +323,6 @@ Public Class MRD_MRDMaster
                         End If
                     Next
                 Else
-                    Dim curnscode As String = hdnDocCodeTemp.Value
                     If CBool(hdnIpPageFirstTimeLoad.Value) = True Then
                         strClass = " class='Active' "
                         blnCheck = " checked='checked' "
@@ -490,7 +489,6 @@ Public Class MRD_MRDMaster
         Dim objBll As New MRDBLL
         Dim Val As String
         Val = objBll.CheckVerifyRights(Session("HoCode"), Session("UserCode"), "MD", "MRDVF")
-        Val = Val
         Return Val
     End Function
 
