@@ -371,14 +371,14 @@ Public Class MRD_MRDMaster
 
                 If mdtRow("MenuUrl").ToString.IndexOf("?") > -1 Then
 
-                    url = CType(mdtRow("MenuUrl") & "&", String)
+                    url = mdtRow("MenuUrl") & "&"
                     url = url.Replace("@Ou_Code", Session("OutletCode"))
                     url = url.Replace("@usercode", Session("UserCode"))
                     url = url.Replace("@username", Session("UserName"))
                     url = url.Replace("@HoCode", Session("HoCode"))
                     url = url.Replace("@DoCode", Session("DoCode"))
                 Else
-                    url = CType(mdtRow("MenuUrl") & "?", String)
+                    url = mdtRow("MenuUrl") & "?"
                 End If
                 url = url & "Nsubmenuid=" & mdtRow("MenuId")
 
@@ -441,7 +441,7 @@ Public Class MRD_MRDMaster
 
                 url = mdtRow("MenuUrl")
                 If mdtRow("MenuUrl").ToString.IndexOf("?") > -1 Then
-                    url = CType(mdtRow("MenuUrl") & "&", String)
+                    url = mdtRow("MenuUrl") & "&"
 
                     url = url.Replace("@Ou_Code", Session("OutletCode"))
                     url = url.Replace("@usercode", Session("UserCode"))
@@ -449,7 +449,7 @@ Public Class MRD_MRDMaster
                     url = url.Replace("@HoCode", Session("HoCode"))
                     url = url.Replace("@DoCode", Session("DoCode"))
                 Else
-                    url = CType(mdtRow("MenuUrl") & "?", String)
+                    url = mdtRow("MenuUrl") & "?"
                 End If
                 url = url & "Nsubmenuid=" & mdtRow("MenuId")
                 If mdtRow("ReportCode") > 0 Then url = url & "&Code=" & mdtRow("ReportCode")
